@@ -260,6 +260,14 @@ Public Class Form1
 
     End Sub
 
+    ' Mono's DataGridViewImageCell cannot format an empty photo (DBNull), so it is shown as no image.
+    Private Sub DGV1_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles DGV1.CellFormatting
+        If e.Value Is DBNull.Value AndAlso e.ColumnIndex = 4 Then
+            e.Value = Nothing
+            e.FormattingApplied = True
+        End If
+    End Sub
+
     Public Shared Function ByteArrayToImage(b As Byte()) As System.Drawing.Image
         Return DirectCast(imgconv.ConvertFrom(b), System.Drawing.Image)
     End Function

@@ -138,7 +138,7 @@ Public Class Form1
         Dim drive As String
         For i As Integer = 0 To drives.Length - 1
             drive = drives(i)
-            TreeView1.Nodes.Add(drive)
+            TreeView1.Nodes.Add(drive, drive)
         Next
 
         '逆順にする
@@ -461,9 +461,14 @@ Public Class Form1
             End If
         Next r
         DGV1.ClearSelection()
+        ' The table is emptied too: under Mono SelectAll selects no rows, and Remove leaves the
+        ' table's rows in place.
+        DataSet1.ｱﾙﾊﾞﾑ用.Clear()
 
         '行を増やす。
         tuika()
+        ' Back to page 1, as the slots below write into the rows of the page shown.
+        page.Text = "1"
         '物件初期化
         TB1.Text = ""
         TB12.Text = ""
@@ -670,11 +675,11 @@ Public Class Form1
         Dim intCount As Integer
         Try
             ' Nodeの配下にあるフォルダ一覧を取得
-            Dim di As New System.IO.DirectoryInfo(e.Node.FullPath)
+            Dim di As New System.IO.DirectoryInfo(e.Node.Name)
 
-            ' Every selection adds the subfolders as child nodes.
+            ' Every selection adds the subfolders as child nodes, each named by its full path.
             For Each findDir As System.IO.DirectoryInfo In di.GetDirectories
-                e.Node.Nodes.Add(findDir.Name)
+                e.Node.Nodes.Add(findDir.FullName, findDir.Name)
                 ' 数え上げる
                 intCount += 1
             Next
@@ -713,7 +718,7 @@ Public Class Form1
         Return bmp
     End Function
 
-    Private Sub TreeView1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TreeView1.Click
+    Private Sub TreeView1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TreeView1.Click, TreeView1.AfterSelect
 
         Try
             Dim filenamej As String
@@ -727,7 +732,7 @@ Public Class Form1
 
             Dim filenameM As String
             filenamej = nodepath
-            filenameM = filenamej & "\"
+            filenameM = filenamej
 
             ' 平結合したファイル名より画像を格納している配列を呼び出し
             Dim Files As String() = System.IO.Directory.GetFiles(filenameM, "*.jpg")
@@ -743,6 +748,9 @@ Public Class Form1
 
             'リストヴュー設定
             ListView1.LargeImageList = ImageList1
+            ' Creating the list's handle first makes each Add copy the thumbnail at once (Mono
+            ' otherwise copies it when drawing, after target has been disposed).
+            Dim listHandle As IntPtr = ImageList1.Handle
 
             'ファイルの数だけループさせる
             Dim index As Integer

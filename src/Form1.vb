@@ -73,8 +73,8 @@ Public Class Form1
 
     Private Sub Form1_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
 
-        ' form2op is set when Form2 is opened and cleared only in Load, so each later activation
-        ' copies Form2's text again while OKText is "OK".
+        ' form2op is set when Form2 is opened and cleared once its OK text has been copied, so a
+        ' later activation keeps the cover text read from an opened .ini.
         If form2op = True Then
             Dim result As String = Form2.Form2Instance.OKText
             If result = "OK" Then
@@ -90,6 +90,7 @@ Public Class Form1
                 Me.TextBox4.Text = 四ページ目
                 Me.TextBox5.Text = 五ページ目
                 Me.TextBox6.Text = 表紙
+                form2op = False
             End If
         End If
 
@@ -274,8 +275,11 @@ Public Class Form1
 
     Private Sub page_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles page.TextChanged
 
-        ' Page n shows rows n*3-3 to n*3-1, so page 2 shows rows 3, 4 and 5. page.Text must
-        ' convert to an integer.
+        ' Page n shows rows n*3-3 to n*3-1, so page 2 shows rows 3, 4 and 5. While page.Text is
+        ' not the number of a page, as when it is retyped, the slots keep what they show.
+        If Not IsNumeric(page.Text) OrElse CInt(page.Text) < 1 OrElse CInt(page.Text) * 3 > DataSet1.ｱﾙﾊﾞﾑ用.Rows.Count Then
+            Exit Sub
+        End If
         Dim n As Integer = page.Text
         ' With fewer than three rows nothing is loaded, and the slots keep what they show.
         If DataSet1.ｱﾙﾊﾞﾑ用.Rows.Count > 2 Then
@@ -411,7 +415,12 @@ Public Class Form1
         Dim dropFile As String
         dropFile = e.Data.GetData(DataFormats.FileDrop)(0)
         ' Only the first dropped file is used.
-        PB1.Image = Image.FromFile(dropFile)
+        Try
+            PB1.Image = Image.FromFile(dropFile)
+        Catch ex As Exception
+            MessageBox.Show("画像ファイルではありません。")
+            Exit Sub
+        End Try
         Dim n As Integer = page.Text
         DGV1.Item(4, n * 3 - 3).Value = PB1.Image
 
@@ -426,9 +435,15 @@ Public Class Form1
     Private Sub PB2_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles PB2.DragDrop
         Dim dropFile As String
         dropFile = e.Data.GetData(DataFormats.FileDrop)(0)
-        PB2.Image = Image.FromFile(dropFile)
+        Try
+            PB2.Image = Image.FromFile(dropFile)
+        Catch ex As Exception
+            MessageBox.Show("画像ファイルではありません。")
+            Exit Sub
+        End Try
         Dim n As Integer = page.Text
         DGV1.Item(4, n * 3 - 2).Value = PB2.Image
+        sinki = False
     End Sub
 
     Private Sub PB3_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles PB3.DragEnter
@@ -440,9 +455,15 @@ Public Class Form1
     Private Sub PB3_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles PB3.DragDrop
         Dim dropFile As String
         dropFile = e.Data.GetData(DataFormats.FileDrop)(0)
-        PB3.Image = Image.FromFile(dropFile)
+        Try
+            PB3.Image = Image.FromFile(dropFile)
+        Catch ex As Exception
+            MessageBox.Show("画像ファイルではありません。")
+            Exit Sub
+        End Try
         Dim n As Integer = page.Text
         DGV1.Item(4, n * 3 - 1).Value = PB3.Image
+        sinki = False
     End Sub
 
 
@@ -537,10 +558,10 @@ Public Class Form1
             TextBox5.Text = srh.ReadLine()
             TextBox6.Text = srh.ReadLine()
             srh.Close()
+            ' Set last so the TextChanged events raised while loading do not leave the album marked
+            ' as edited.
+            sinki = True
         End If
-        ' Set last so the TextChanged events raised while loading do not leave the album marked as
-        ' edited.
-        sinki = True
     End Sub
 
     Sub hozon1()
@@ -548,7 +569,10 @@ Public Class Form1
 
     End Sub
 
-    Sub hozon()
+    ''' <summary>
+    ''' Saves through the Save As dialog, and returns False when it was cancelled.
+    ''' </summary>
+    Function hozon() As Boolean
 
 
         Dim res As DialogResult = SFD.ShowDialog()
@@ -565,10 +589,11 @@ Public Class Form1
             '表示事項をiniファイルへ
             hyousihozon()
             上書き保存SToolStripMenuItem.Enabled = True
+            sinki = True
 
         End If
-        sinki = True
-    End Sub
+        Return res = Windows.Forms.DialogResult.OK
+    End Function
 
     Sub hyousihozon()
         ''表示事項のファイル作成
@@ -587,9 +612,9 @@ Public Class Form1
     End Sub
 
     Private Sub 名前を付けて保存AToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 名前を付けて保存AToolStripMenuItem.Click
-        hozon()
-
-        MessageBox.Show("保存完了しました。")
+        If hozon() Then
+            MessageBox.Show("保存完了しました。")
+        End If
     End Sub
 
     Private Sub 上書き保存SToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 上書き保存SToolStripMenuItem.Click
@@ -602,23 +627,35 @@ Public Class Form1
     End Sub
 
     Private Sub 新規作成NToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 新規作成NToolStripMenuItem.Click
+        Dim res As DialogResult
         If sinki = True Then
         Else
-            ' fNameon is True only after a file was opened, so only then is the known .kmf
-            ' overwritten.
+            ' Yes saves, No goes on without saving, and Cancel (or a cancelled Save As) keeps the
+            ' album. fNameon is True only after a file was opened, so only then are the known .kmf
+            ' and .ini overwritten.
             If fNameon Then
-                MessageBox.Show("編集中のファイルを保存しますか？", "",
+                res = MessageBox.Show("編集中のファイルを保存しますか？", "",
                     MessageBoxButtons.YesNoCancel)
-                DataSet1.WriteXml(kmfName, System.Data.XmlWriteMode.WriteSchema)
+                If res = Windows.Forms.DialogResult.Yes Then
+                    DataSet1.WriteXml(kmfName, System.Data.XmlWriteMode.WriteSchema)
+                    hyousihozon()
+                End If
             Else
-                MessageBox.Show("編集中のファイルを保存しますか？", "",
+                res = MessageBox.Show("編集中のファイルを保存しますか？", "",
                     MessageBoxButtons.YesNoCancel)
-                hozon()
+                If res = Windows.Forms.DialogResult.Yes AndAlso Not hozon() Then
+                    res = Windows.Forms.DialogResult.Cancel
+                End If
+            End If
+            If res = Windows.Forms.DialogResult.Cancel Then
+                Exit Sub
             End If
         End If
 
         ClearAlbum()
         fNameon = False
+        ' The new album has no file, so 上書き保存 waits for the next open or Save As.
+        上書き保存SToolStripMenuItem.Enabled = False
     End Sub
 
     Private Sub 印刷プレビューVToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 印刷プレビューVToolStripMenuItem.Click
@@ -677,9 +714,12 @@ Public Class Form1
             ' Nodeの配下にあるフォルダ一覧を取得
             Dim di As New System.IO.DirectoryInfo(e.Node.Name)
 
-            ' Every selection adds the subfolders as child nodes, each named by its full path.
+            ' Each selection adds the subfolders not yet listed as child nodes, each named by its
+            ' full path.
             For Each findDir As System.IO.DirectoryInfo In di.GetDirectories
-                e.Node.Nodes.Add(findDir.FullName, findDir.Name)
+                If Not e.Node.Nodes.ContainsKey(findDir.FullName) Then
+                    e.Node.Nodes.Add(findDir.FullName, findDir.Name)
+                End If
                 ' 数え上げる
                 intCount += 1
             Next
@@ -688,7 +728,9 @@ Public Class Form1
             nodepath = System.IO.Path.GetFullPath(di.FullName)
 
         Catch err As Exception
-
+            ' nodepath still follows the selection, so an unreadable folder lists no photos rather
+            ' than the previous folder's.
+            nodepath = e.Node.Name
         End Try
 
     End Sub
@@ -703,7 +745,7 @@ Public Class Form1
 
         '背景を白で塗りつぶす
         Dim g As Graphics = Graphics.FromImage(bmp)
-        g.FillRectangle(New SolidBrush(Color.White), 0, 0, w, h)
+        g.FillRectangle(Brushes.White, 0, 0, w, h)
 
         'サイズを変更
         Dim r1 As Double = CType(w, Double) / CType(image.Width, Double)
@@ -791,17 +833,19 @@ Public Class Form1
                     PB3.Image = Image.FromFile(filename)
                     DGV1.Item(4, n * 3 - 1).Value = PB3.Image
                 Else
-                    ' All three slots are full. Rows are appended first because tugino only
-                    ' advances when a later page exists; its page change reloads the slots, then
-                    ' the photo goes into the first slot of page n + 1.
-                    tuika()
+                    ' All three slots are full. On the last page rows are appended first because
+                    ' tugino only advances when a later page exists; its page change reloads the
+                    ' slots, then the photo goes into the first empty slot from page n + 1 on.
+                    If n * 3 >= DataSet1.ｱﾙﾊﾞﾑ用.Rows.Count Then
+                        tuika()
+                    End If
                     tugino()
-                    PB1.Image = Image.FromFile(filename)
-                    DGV1.Item(4, (n + 1) * 3 - 3).Value = PB1.Image
+                    ListView1_DoubleClick(sender, e)
 
                 End If
             End If
         End If
+        sinki = False
 
     End Sub
 
@@ -812,7 +856,7 @@ Public Class Form1
     Private Sub 内容CToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 内容CToolStripMenuItem.Click
         Dim filePath As String = GetAppPath() + "\manual.htm"
         Dim path As String = System.Environment.GetFolderPath(System.Environment.SpecialFolder.ProgramFiles)
-        Shell(path + "\Internet Explorer\iexplore.exe " + filePath, vbMinimizedFocus)
+        Shell(path + "\Internet Explorer\iexplore.exe """ + filePath + """", vbMinimizedFocus)
     End Sub
 
     Private Sub 終了XToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 終了XToolStripMenuItem.Click
@@ -824,6 +868,7 @@ Public Class Form1
         PB1.Image = Nothing
         Dim n As Integer = page.Text
         DGV1.Item(4, n * 3 - 3).Value = PB1.Image
+        sinki = False
 
     End Sub
 
@@ -831,12 +876,14 @@ Public Class Form1
         PB2.Image = Nothing
         Dim n As Integer = page.Text
         DGV1.Item(4, n * 3 - 2).Value = PB2.Image
+        sinki = False
     End Sub
 
     Private Sub TSM3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSM3.Click
         PB3.Image = Nothing
         Dim n As Integer = page.Text
         DGV1.Item(4, n * 3 - 1).Value = PB3.Image
+        sinki = False
     End Sub
 
     ''' <summary>
@@ -850,6 +897,7 @@ Public Class Form1
         DGV1.Item(4, n * 3 - 2).Value = PB2.Image
         PB3.Image = Nothing
         DGV1.Item(4, n * 3 - 1).Value = PB3.Image
+        sinki = False
     End Sub
 
 End Class

@@ -79,16 +79,19 @@ Public Module Album
         End Try
     End Function
 
-    ''' <summary>Runs the action and answers each modal dialog that it opens with the next result.</summary>
+    ''' <summary>Runs the action and answers each modal dialog that it opens with the next result; it fails when another number of dialogs opens.</summary>
     Public Sub Answering(ByVal action As Action, ByVal ParamArray results() As DialogResult)
         Dim answered As Integer = 0
         Dim timer As New Timer With {.Interval = 200}
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms
-                                       If f.Modal AndAlso answered < results.Length Then
-                                           ' A file dialog gives OK only through its own button.
+                                       If f.Modal Then
+                                           ' A file dialog gives OK only through its own button. A dialog past
+                                           ' the given answers is cancelled and counted, so the count check fails.
                                            Dim accept = TryCast(f.AcceptButton, Button)
-                                           If results(answered) = DialogResult.OK AndAlso accept IsNot Nothing Then
+                                           If answered >= results.Length Then
+                                               f.DialogResult = DialogResult.Cancel
+                                           ElseIf results(answered) = DialogResult.OK AndAlso accept IsNot Nothing Then
                                                accept.PerformClick()
                                            Else
                                                f.DialogResult = results(answered)

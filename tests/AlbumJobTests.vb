@@ -43,6 +43,10 @@ Public Class AlbumJobTests
             Assert.Equal("1", form.page.Text)
             form.page.Text = "2"
             Assert.Equal("題4", form.TB2.Text)
+            ' While the page box is retyped, or holds a page past the last, the slots stay as they are.
+            form.page.Text = ""
+            form.page.Text = "3"
+            Assert.Equal("題4", form.TB2.Text)
         Finally
             form.Close()
         End Try
@@ -79,6 +83,17 @@ Public Class AlbumJobTests
             Assert.NotNull(form.PB2.Image)
             Dim stored = DirectCast(form.DataSet1.ｱﾙﾊﾞﾑ用.Rows(1)("写真"), Byte())
             Assert.Equal(Color.Green.ToArgb(), New Bitmap(New IO.MemoryStream(stored)).GetPixel(20, 15).ToArgb(), New ColourComparer())
+            Assert.IsType(Of DBNull)(form.DataSet1.ｱﾙﾊﾞﾑ用.Rows(0)("写真"))
+            ' The drop is an edit, so 新規作成 asks first, and Cancel keeps the photo.
+            Album.Answering(Sub() form.新規作成NToolStripMenuItem.PerformClick(), DialogResult.Cancel)
+            Assert.NotNull(form.PB2.Image)
+
+            ' A file that is not an image is refused with a message.
+            Dim memo = IO.Path.Combine(Album.NewFolder(), "memo.txt")
+            IO.File.WriteAllText(memo, "memo")
+            Dim memoDrop As New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {memo}), 0, 0, 0, DragDropEffects.All, DragDropEffects.Copy)
+            Album.Answering(Sub() Album.Raise(form, "PB1_DragDrop", form.PB1, memoDrop), DialogResult.OK)
+            Assert.Null(form.PB1.Image)
             Assert.IsType(Of DBNull)(form.DataSet1.ｱﾙﾊﾞﾑ用.Rows(0)("写真"))
 
             Dim text As New DragEventArgs(New DataObject(DataFormats.Text, "x"), 0, 0, 0, DragDropEffects.All, DragDropEffects.None)
@@ -117,7 +132,9 @@ Public Class AlbumJobTests
         Try
             Album.SelectFolder(form, folder)
             form.ListView1.Items(0).Selected = True
-            For i = 1 To 3
+            Album.Raise(form, "ListView1_DoubleClick")
+            Album.Answering(Sub() form.新規作成NToolStripMenuItem.PerformClick(), DialogResult.Cancel)
+            For i = 2 To 3
                 Album.Raise(form, "ListView1_DoubleClick")
             Next
             Assert.NotNull(form.PB3.Image)
@@ -128,6 +145,15 @@ Public Class AlbumJobTests
             Assert.IsType(Of Byte())(form.DataSet1.ｱﾙﾊﾞﾑ用.Rows(3)("写真"))
             Assert.IsType(Of DBNull)(form.DataSet1.ｱﾙﾊﾞﾑ用.Rows(4)("写真"))
             Assert.NotNull(form.PB1.Image)
+
+            ' From a full page that is not the last, the photo goes into the next empty slot, and no
+            ' rows are added.
+            form.mae.PerformClick()
+            Album.Raise(form, "ListView1_DoubleClick")
+            Assert.Equal(6, form.DataSet1.ｱﾙﾊﾞﾑ用.Rows.Count)
+            Assert.Equal("2", form.page.Text)
+            Assert.IsType(Of Byte())(form.DataSet1.ｱﾙﾊﾞﾑ用.Rows(4)("写真"))
+            Assert.NotNull(form.PB2.Image)
         Finally
             form.Close()
         End Try
@@ -138,11 +164,13 @@ Public Class AlbumJobTests
         Dim photo = Album.Photo(Color.Red)
         Dim form = Album.Start(Row("00001", "1", photo), Row("00002", "2", photo), Row("00003", "3", photo))
         Try
+            form.TSM2.PerformClick()
+            Assert.IsType(Of DBNull)(form.DataSet1.ｱﾙﾊﾞﾑ用.Rows(1)("写真"))
+            ' Clearing a photo is an edit, so 新規作成 asks first, and Cancel keeps the album.
+            Album.Answering(Sub() form.新規作成NToolStripMenuItem.PerformClick(), DialogResult.Cancel)
             form.page.Text = "1.1"
             form.page.Text = "1"
-            form.TSM2.PerformClick()
             Assert.Null(form.PB2.Image)
-            Assert.IsType(Of DBNull)(form.DataSet1.ｱﾙﾊﾞﾑ用.Rows(1)("写真"))
             Assert.IsType(Of Byte())(form.DataSet1.ｱﾙﾊﾞﾑ用.Rows(0)("写真"))
             form.TSM4.PerformClick()
             Assert.Null(form.PB1.Image)
@@ -186,6 +214,17 @@ Public Class AlbumJobTests
                 Assert.Equal("上書き", other.TB2.Text)
                 Assert.NotNull(other.PB1.Image)
                 Assert.Equal(covers, {other.TextBox1Text, other.TextBox2Text, other.TextBox3Text, other.TextBox4Text, other.TextBox5Text, other.TextBox6Text})
+
+                ' 新規作成 after an edit, answered Yes, saves both files of the opened album, and
+                ' 上書き保存 no longer points at them.
+                other.TB1.Text = "新規前"
+                other.TextBox1.Text = "新規前の表紙"
+                Album.Answering(Sub() other.新規作成NToolStripMenuItem.PerformClick(), DialogResult.Yes)
+                Assert.StartsWith("新規前の表紙" & vbCrLf, IO.File.ReadAllText(ini, Text.Encoding.GetEncoding(932)))
+                Dim saved As New DataSet1
+                saved.ReadXml(kmf)
+                Assert.Equal("新規前", saved.ｱﾙﾊﾞﾑ用.Rows(0)("No"))
+                Assert.False(other.上書き保存SToolStripMenuItem.Enabled)
             Finally
                 other.Close()
             End Try
@@ -201,7 +240,14 @@ Public Class AlbumJobTests
             form.page.Text = "2"
             form.TB1.Text = "編集"
             form.TextBox1.Text = "表紙"
-            Album.Answering(Sub() form.新規作成NToolStripMenuItem.PerformClick(), DialogResult.No, DialogResult.Cancel)
+            Album.Answering(Sub() form.新規作成NToolStripMenuItem.PerformClick(), DialogResult.Cancel)
+            Assert.Equal("編集", form.TB1.Text)
+            ' Cancelled open and Save As dialogs save nothing, say nothing and leave the album edited.
+            Album.Answering(Sub() form.開くOToolStripMenuItem.PerformClick(), DialogResult.Cancel)
+            Album.Answering(Sub() form.名前を付けて保存AToolStripMenuItem.PerformClick(), DialogResult.Cancel)
+            Album.Answering(Sub() form.新規作成NToolStripMenuItem.PerformClick(), DialogResult.Yes, DialogResult.Cancel)
+            Assert.Equal("編集", form.TB1.Text)
+            Album.Answering(Sub() form.新規作成NToolStripMenuItem.PerformClick(), DialogResult.No)
             Assert.Equal(3, form.DataSet1.ｱﾙﾊﾞﾑ用.Rows.Count)
             Assert.Equal(3, form.DGV1.Rows.Count)
             Assert.Equal({"00001", "00002", "00003"}, form.DataSet1.ｱﾙﾊﾞﾑ用.Rows.Cast(Of DataRow)().Select(Function(r) r("ID")))

@@ -18,15 +18,19 @@ Public Class CoverAboutReportTests
             Album.Raise(form, "OnActivated", EventArgs.Empty)
             Assert.Equal({"行0", "行1", "行2", "行3", "行4", "行5"},
                          {form.TextBox1Text, form.TextBox2Text, form.TextBox3Text, form.TextBox4Text, form.TextBox5Text, form.TextBox6Text})
+            ' Cover text read later from an opened album's .ini stays on the next activation.
+            form.TextBox1Text = "開いた表紙"
+            Album.Raise(form, "OnActivated", EventArgs.Empty)
+            Assert.Equal("開いた表紙", form.TextBox1Text)
 
             form.表紙設定ToolStripMenuItem.PerformClick()
             cover = Form2.Form2Instance
-            Assert.Equal("行0", cover.TextBox1.Text)
+            Assert.Equal("開いた表紙", cover.TextBox1.Text)
             Assert.Equal("行5", cover.TextBox6.Text)
             cover.TextBox1.Text = "取り消す"
             cover.Cancel_Button.PerformClick()
             Album.Raise(form, "OnActivated", EventArgs.Empty)
-            Assert.Equal("行0", form.TextBox1Text)
+            Assert.Equal("開いた表紙", form.TextBox1Text)
         Finally
             form.Close()
         End Try

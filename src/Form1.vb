@@ -275,14 +275,14 @@ Public Class Form1
 
     Private Sub page_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles page.TextChanged
 
-        ' Page n shows rows n*3-3 to n*3-1, so page 2 shows rows 3, 4 and 5. While page.Text is
-        ' not the number of a page, as when it is retyped, the slots keep what they show.
-        If Not IsNumeric(page.Text) OrElse CInt(page.Text) < 1 OrElse CInt(page.Text) * 3 > DataSet1.ｱﾙﾊﾞﾑ用.Rows.Count Then
+        ' Page n shows rows n*3-3 to n*3-1, so page 2 shows rows 3, 4 and 5.
+        If Not IsNumeric(page.Text) Then
             Exit Sub
         End If
         Dim n As Integer = page.Text
-        ' With fewer than three rows nothing is loaded, and the slots keep what they show.
-        If DataSet1.ｱﾙﾊﾞﾑ用.Rows.Count > 2 Then
+        ' Only a page within the rows is loaded (with fewer than three rows, none). Otherwise, as
+        ' while the page box is retyped, the slots keep what they show.
+        If n >= 1 AndAlso n * 3 <= DataSet1.ｱﾙﾊﾞﾑ用.Rows.Count Then
             ' Setting these boxes raises their TextChanged handlers, which write the same values
             ' back into the grid.
             TB1.Text = DGV1.Item(1, n * 3 - 3).Value.ToString()

@@ -76,8 +76,7 @@ Public Class Form1
         ' form2op is set when Form2 is opened and cleared once its OK text has been copied, so a
         ' later activation keeps the cover text read from an opened .ini.
         If form2op = True Then
-            Dim result As String = Form2.Form2Instance.OKText
-            If result = "OK" Then
+            If Form2.Form2Instance.OKText = "OK" Then
                 Dim 一ページ目 As String = Form2.Form2Instance.TextBox1Text
                 Dim 二ページ目 As String = Form2.Form2Instance.TextBox2Text
                 Dim 三ページ目 As String = Form2.Form2Instance.TextBox3Text
@@ -302,35 +301,23 @@ Public Class Form1
             PB2.Image = Nothing
             PB3.Image = Nothing
 
-            Dim b As Byte()
-            Dim d As System.Drawing.Image
             ' An empty photo cell holds DBNull, whose ToString is an empty string, so only filled
             ' cells are decoded.
             If DGV1.Item(4, n * 3 - 3).Value.ToString = "" Then
             Else
-                b = DGV1.Item(4, n * 3 - 3).Value
-                d = ByteArrayToImage(b)
-                PB1.Image = d
+                PB1.Image = ByteArrayToImage(DGV1.Item(4, n * 3 - 3).Value)
 
             End If
 
-            Dim b2 As Byte()
-            Dim d2 As System.Drawing.Image
             If DGV1.Item(4, n * 3 - 2).Value.ToString = "" Then
             Else
-                b2 = DGV1.Item(4, n * 3 - 2).Value
-                d2 = ByteArrayToImage(b2)
-                PB2.Image = d2
+                PB2.Image = ByteArrayToImage(DGV1.Item(4, n * 3 - 2).Value)
 
             End If
 
-            Dim b3 As Byte()
-            Dim d3 As System.Drawing.Image
             If DGV1.Item(4, n * 3 - 1).Value.ToString = "" Then
             Else
-                b3 = DGV1.Item(4, n * 3 - 1).Value
-                d3 = ByteArrayToImage(b3)
-                PB3.Image = d3
+                PB3.Image = ByteArrayToImage(DGV1.Item(4, n * 3 - 1).Value)
             End If
         End If
     End Sub
@@ -709,7 +696,6 @@ Public Class Form1
     End Sub
 
     Private Sub TreeView1_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
-        Dim intCount As Integer
         Try
             ' Nodeの配下にあるフォルダ一覧を取得
             Dim di As New System.IO.DirectoryInfo(e.Node.Name)
@@ -720,8 +706,6 @@ Public Class Form1
                 If Not e.Node.Nodes.ContainsKey(findDir.FullName) Then
                     e.Node.Nodes.Add(findDir.FullName, findDir.Name)
                 End If
-                ' 数え上げる
-                intCount += 1
             Next
 
             ' nodepath is the folder whose images TreeView1_Click lists.
@@ -748,8 +732,8 @@ Public Class Form1
         g.FillRectangle(Brushes.White, 0, 0, w, h)
 
         'サイズを変更
-        Dim r1 As Double = CType(w, Double) / CType(image.Width, Double)
-        Dim r2 As Double = CType(h, Double) / CType(image.Height, Double)
+        Dim r1 As Double = w / image.Width
+        Dim r2 As Double = h / image.Height
         Dim r As Double = Math.Min(r1, r2)
         Dim new_w As Integer = CType(image.Width * r, Integer)
         Dim new_h As Integer = CType(image.Height * r, Integer)
@@ -763,21 +747,14 @@ Public Class Form1
     Private Sub TreeView1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TreeView1.Click, TreeView1.AfterSelect
 
         Try
-            Dim filenamej As String
-
             ListView1.Clear()
 
             ImageList1.Images.Clear()
 
-            ' "nodepath"と"返還前ファイル名"を平結合
             '画像の数と保存されている場所
 
-            Dim filenameM As String
-            filenamej = nodepath
-            filenameM = filenamej
-
-            ' 平結合したファイル名より画像を格納している配列を呼び出し
-            Dim Files As String() = System.IO.Directory.GetFiles(filenameM, "*.jpg")
+            ' nodepathのフォルダより画像を格納している配列を呼び出し
+            Dim Files As String() = System.IO.Directory.GetFiles(nodepath, "*.jpg")
 
             '編集画面上のリスト表示の大きさ-----ここでサイズを調整してください------------
             Dim w, h As Integer

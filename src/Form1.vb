@@ -113,11 +113,11 @@ Public Class Form1
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         form2op = False 'テキスト反映するか否かどうか
-        ' The table is filled before L5 and tuika, so tuika only tops the existing rows up to
-        ' whole pages.
+        ' The table is filled before ShowPageCount and tuika, so tuika only tops the existing rows
+        ' up to whole pages.
         Me.ｱﾙﾊﾞﾑ用TableAdapter.Fill(Me.DataSet1.ｱﾙﾊﾞﾑ用)
         'ページ数の表示
-        L5()
+        ShowPageCount()
         '写真枠にドラッグできるようにする。
         PB1.AllowDrop = True
         PB2.AllowDrop = True
@@ -151,7 +151,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub L5()
+    Private Sub ShowPageCount()
         'ページ数の取得
         Dim gyous As String = DataSet1.ｱﾙﾊﾞﾑ用.Rows.Count
         ' Equals the ceiling of rows / 3. Example: 3 rows gives Round(1.33) = 1 and 4 rows gives
@@ -231,7 +231,7 @@ Public Class Form1
         Dim no As Integer
         '行数とページ数の計算
         gyou = DataSet1.ｱﾙﾊﾞﾑ用.Rows.Count + 1
-        ' Same ceiling as L5: 5 rows gives Round(2) = 2 pages.
+        ' Same ceiling as ShowPageCount: 5 rows gives Round(2) = 2 pages.
         no = Math.Round(gyou / 3, 0)
 
         Dim n As Integer = page.Text
@@ -521,7 +521,7 @@ Public Class Form1
             DataSet1.ReadXml(kmfName, XmlReadMode.ReadSchema)
             上書き保存SToolStripMenuItem.Enabled = True
             'ページ数表示
-            L5()
+            ShowPageCount()
 
             'ページとして1を設定
             page.Text = "1.1"

@@ -40,7 +40,7 @@ Namespace Microsoft.Reporting.WinForms
             Throw New InvalidOperationException("The report definition '" & ReportEmbeddedResource & "' was not found.")
         End Function
 
-        Private Shared Function Named(ByVal doc As XDocument, ByVal kind As String) As IEnumerable(Of XElement)
+        Private Shared Function Named(ByVal doc As XContainer, ByVal kind As String) As IEnumerable(Of XElement)
             Return doc.Descendants().Where(Function(x) x.Name.LocalName = kind)
         End Function
 
@@ -78,7 +78,7 @@ Namespace Microsoft.Reporting.WinForms
                 If source Is Nothing OrElse source.Value Is Nothing Then Continue For
                 Dim list As Object = source.Value
                 If TypeOf list Is IListSource Then list = DirectCast(list, IListSource).GetList()
-                Dim fields = ds.Descendants().Where(Function(f) f.Name.LocalName = "Field").ToList()
+                Dim fields = Named(ds, "Field").ToList()
                 For Each item In DirectCast(list, IEnumerable)
                     Dim props = TypeDescriptor.GetProperties(item)
                     Dim cells As New List(Of String)
